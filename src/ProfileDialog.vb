@@ -22,19 +22,19 @@ Partial Friend NotInheritable Class ProfileDialog
         ' Keeps the name the dialog opened with, so a save can tell whether the profile was
         ' renamed.
         Me.Tag = ProfileNameTextBox.Text
-        ProfileStore.c_FormTranslate(Me, True)
+        ProfileStore.ApplyTheme(Me, True)
 
-        ProfileNameLabel.Text = ProfileStore.Translate("Profile name", ProfileStore.Languages.Profile_Manager, Nothing)
-        UserLabel.Text = ProfileStore.Translate("User name", ProfileStore.Languages.Profile_Manager, Nothing)
-        PasswordLabel1.Text = ProfileStore.Translate("Password", ProfileStore.Languages.Profile_Manager, Nothing)
-        PasswordLabel2.Text = ProfileStore.Translate("Confirm Password", ProfileStore.Languages.Profile_Manager, Nothing)
-        SecureCheckBox.Text = ProfileStore.Translate("Secure profile", ProfileStore.Languages.Profile_Manager, Nothing)
-        DefaultProfileCheckBox.Text = ProfileStore.Translate("Default profile", ProfileStore.Languages.Profile_Manager, Nothing)
+        ProfileNameLabel.Text = ProfileStore.Lang("Profile name", ProfileStore.eLang.Profile_Manager, Nothing)
+        UserLabel.Text = ProfileStore.Lang("User name", ProfileStore.eLang.Profile_Manager, Nothing)
+        PasswordLabel1.Text = ProfileStore.Lang("Password", ProfileStore.eLang.Profile_Manager, Nothing)
+        PasswordLabel2.Text = ProfileStore.Lang("Confirm Password", ProfileStore.eLang.Profile_Manager, Nothing)
+        SecureCheckBox.Text = ProfileStore.Lang("Secure profile", ProfileStore.eLang.Profile_Manager, Nothing)
+        DefaultProfileCheckBox.Text = ProfileStore.Lang("Default profile", ProfileStore.eLang.Profile_Manager, Nothing)
 
-        OkButton.Text = ProfileStore.Translate("&Save", ProfileStore.Languages.Common, Nothing)
-        CancelButton.Text = ProfileStore.Translate("Cancel", ProfileStore.Languages.Common, Nothing)
+        OkButton.Text = ProfileStore.Lang("&Save", ProfileStore.eLang.Common, Nothing)
+        CancelButton.Text = ProfileStore.Lang("Cancel", ProfileStore.eLang.Common, Nothing)
 
-        Call ProfileStore.c_FormTranslate(Me)
+        Call ProfileStore.AcceptTheme(Me)
     End Sub
 
     ''' <summary>
@@ -53,19 +53,19 @@ Partial Friend NotInheritable Class ProfileDialog
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' Check form and save profile settings
         If ProfileNameTextBox.Text = vbNullString Then
-            ProfileStore.Translate("Profile name cannot be blank.", MsgBoxStyle.Critical, ProfileStore.Languages.Profile_Manager, Nothing)
+            ProfileStore.ShowMessage("Profile name cannot be blank.", MsgBoxStyle.Critical, ProfileStore.eLang.Profile_Manager, Nothing)
             ProfileNameTextBox.Focus()
             Exit Sub
         End If
 
         If UserTextBox.Text = vbNullString Then
-            ProfileStore.Translate("User name cannot be blank.", MsgBoxStyle.Critical, ProfileStore.Languages.Profile_Manager, Nothing)
+            ProfileStore.ShowMessage("User name cannot be blank.", MsgBoxStyle.Critical, ProfileStore.eLang.Profile_Manager, Nothing)
             UserTextBox.Focus()
             Exit Sub
         End If
 
         If Password1TextBox.Text = vbNullString Then
-            ProfileStore.Translate("Passwords cannot be blank.", MsgBoxStyle.Critical, ProfileStore.Languages.Profile_Manager, Nothing)
+            ProfileStore.ShowMessage("Passwords cannot be blank.", MsgBoxStyle.Critical, ProfileStore.eLang.Profile_Manager, Nothing)
             Password1TextBox.Focus()
             Exit Sub
         End If
@@ -73,7 +73,7 @@ Partial Friend NotInheritable Class ProfileDialog
         ' Ordinal comparison is needed here because Option Compare Text would otherwise treat
         ' passwords differing only in letter case as equal.
         If String.CompareOrdinal(Password1TextBox.Text, Password2TextBox.Text) <> 0 Then
-            ProfileStore.Translate("Passwords do not match.", MsgBoxStyle.Critical, ProfileStore.Languages.Profile_Manager, Nothing)
+            ProfileStore.ShowMessage("Passwords do not match.", MsgBoxStyle.Critical, ProfileStore.eLang.Profile_Manager, Nothing)
             Password1TextBox.Focus()
             Exit Sub
         End If
@@ -88,25 +88,25 @@ Partial Friend NotInheritable Class ProfileDialog
             Try
                 ' The old profile may sit under either key. Each delete is tried on its own, and a
                 ' failure (for example, a missing key) is ignored.
-                ProfileStore.SecureProfilesKey.DeleteSubKeyTree(tempProfile)
+                ProfileStore.UserProfilesKey.DeleteSubKeyTree(tempProfile)
             Catch
             End Try
             Try
-                ProfileStore.ProfilesKey.DeleteSubKeyTree(tempProfile)
+                ProfileStore.MachineProfilesKey.DeleteSubKeyTree(tempProfile)
             Catch
             End Try
         End If
 
         ' If this is the only profile (i.e. the first profile created),
         '  make it the default profile.
-        If ProfileStore.c_ProfileCount = 1 Then
+        If ProfileStore.ProfileCount = 1 Then
             DefaultProfileCheckBox.Checked = True
         End If
 
         ' If default profile was selected, store it in the default profile registry entry. Otherwise
         '  delete the default profile entry if it points to this profile.
         If DefaultProfileCheckBox.Checked Then
-            ProfileStore.c_SetDefaultProfile(ProfileNameTextBox.Text)
+            ProfileStore.SetDefaultProfile(ProfileNameTextBox.Text)
         Else
             Dim tempDefaultProfile As String = ProfileStore.GetDefaultProfile
             If tempDefaultProfile <> vbNullString Then

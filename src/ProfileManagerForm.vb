@@ -48,7 +48,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 
 		'Taskleiste ###########################################################################################################################
 
-		MainForm.DrawText(Me, Text, Assets.RdpImage, 40, 12)
+		MainForm.DrawText(Me, Text, My.Resources.RdpImage, 40, 12)
 
 		'Load List ############################################################################################################################
 
@@ -131,7 +131,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 		Dim SettingsForm As ProfileDialog = ApplicationHost.Forms.ProfileDialog
 		'Taskbar icon
 		SettingsForm.Text = ProfileStore.Lang("Add Profile", ProfileStore.eLang.Profile_Manager, Nothing)
-		MainForm.DrawText(ApplicationHost.Forms.ProfileDialog, ApplicationHost.Forms.ProfileDialog.Text, Assets.RdpImage, 30, 10)
+		MainForm.DrawText(ApplicationHost.Forms.ProfileDialog, ApplicationHost.Forms.ProfileDialog.Text, My.Resources.RdpImage, 30, 10)
 		SettingsForm.ProfileNameTextBox.Focus()
 		SettingsForm.ShowDialog()
 
@@ -222,7 +222,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 		SettingsForm.ProfileNameTextBox.Text = Profile
 		'Don't show dialog if requested -> is silent mode
 		If SilentMode = False Then
-			MainForm.DrawText(ApplicationHost.Forms.ProfileDialog, ApplicationHost.Forms.ProfileDialog.Text, Assets.RdpImage, 30, 10)
+			MainForm.DrawText(ApplicationHost.Forms.ProfileDialog, ApplicationHost.Forms.ProfileDialog.Text, My.Resources.RdpImage, 30, 10)
 
 			If Not ApplicationHost.Forms.MainForm.Visible Then
 				SettingsForm.ShowIcon = True
@@ -263,7 +263,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 			If Not SilentMode Then
 				'Refresh main form
 				With ApplicationHost.Forms.MainForm
-					.TitleLabel.Text = .ProfileSelector.Text
+					.TitleLabel.Text = .ProfileComboBox.Text
 					.ProfileOption.Checked = True
 				End With
 
@@ -419,7 +419,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 										' fails the check below.
 										If Password = Nothing Then Continue For
 
-									Case "On Top"
+									Case "OnTop"
 										Secure = .InnerText
 								End Select
 							End With
@@ -492,7 +492,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 								' decrypt to nothing.
 								.WriteString(ProfileCrypto.Encrypt(Password, ProfileCrypto.ProtectionScope.Simple))
 								.WriteEndElement()
-								.WriteStartElement("On Top")
+								.WriteStartElement("OnTop")
 								.WriteString(Row.Cells(3).FormattedValue.ToString)
 								.WriteEndElement()
 								.WriteEndElement()
