@@ -23,12 +23,15 @@ Partial Friend NotInheritable Class StatusForm
 	End Sub
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
+	Friend WithEvents tmrTime As System.Windows.Forms.Timer
 	Friend WithEvents StatusLabel As System.Windows.Forms.Label
 	Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container
+		Me.tmrTime = New System.Windows.Forms.Timer(Me.components)
 		Me.StatusLabel = New System.Windows.Forms.Label
 		Me.CancelButton = New System.Windows.Forms.Button
 		Me.SuspendLayout()

@@ -29,7 +29,7 @@ Private Sub OnLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles 
     With Me
         .Icon = My.Resources.AppIcon
         .Tag = txtProfileName.Text
-        Common.applyForm(Me)
+        ProfileStore.ApplyTheme(Me, False)
         .Refresh()
     End With
 End Sub
@@ -62,32 +62,32 @@ Private Sub Button_Save(ByVal sender As Object, ByVal e As System.EventArgs) Han
         txtProfilePassword1.Focus()
     Else
         Dim user_enc As String = Nothing
-        user_enc = Crypto.Encrypt(Crypto.EncryptProvider.TripleDES, txtProfilePassword1.Text, Nothing, Application.ProductName)
-        Common.saveProfile(txtProfileName.Text, txtProfileUser.Text, user_enc)
+        user_enc = ProfileCrypto.Encrypt(txtProfilePassword1.Text, ProfileCrypto.ProtectionScope.Simple)
+        ProfileStore.SaveProfile(txtProfileName.Text, txtProfileUser.Text, txtProfilePassword1.Text, True, True)
 
         If CStr(Me.Tag) <> txtProfileName.Text Then
             If CStr(Me.Tag) <> Nothing Then
                 Try
-                    Common.RDP_Profile_Key.DeleteSubKeyTree(CStr(Me.Tag))
+                    ProfileStore.UserProfilesKey.DeleteSubKeyTree(CStr(Me.Tag))
                 Catch
                 End Try
             End If
         End If
 
-        If Common.RDP_Profile_Key.SubKeyCount = 1 Then
+        If ProfileStore.UserProfilesKey.SubKeyCount = 1 Then
             chkDefaultProfile.Checked = True
         End If
 
         If chkDefaultProfile.Checked Then
-            Common.RDP_Settings_Key.SetValue("ProfileDefaultName", txtProfileName.Text)
-        ElseIf CStr(Common.RDP_Settings_Key.GetValue("ProfileDefaultName", Nothing)) <> Nothing AndAlso CStr(Common.RDP_Settings_Key.GetValue("ProfileDefaultName", Nothing)) = txtProfileName.Text Then
-            Common.RDP_Settings_Key.DeleteValue("ProfileDefaultName", False)
+            ProfileStore.SettingsKey.SetValue("DefaultProfile", txtProfileName.Text)
+        ElseIf CStr(ProfileStore.SettingsKey.GetValue("DefaultProfile", Nothing)) <> Nothing AndAlso CStr(ProfileStore.SettingsKey.GetValue("DefaultProfile", Nothing)) = txtProfileName.Text Then
+            ProfileStore.SettingsKey.DeleteValue("DefaultProfile", False)
         End If
 
-        With My.Forms.frmGUI
-            Common.loadProfile(txtProfileName.Text, .txtUserName.Text, Nothing)
+        With ApplicationHost.Forms.MainForm
+            ProfileStore.LoadProfile(txtProfileName.Text, .txtUserName.Text, Nothing, True)
             .txtLastUserName.Text = .txtUserName.Text
-            .txtPassword.Text = Crypto.Decrypt(user_enc, Nothing, Nothing)
+            .txtPassword.Text = ProfileCrypto.Decrypt(user_enc, ProfileCrypto.ProtectionScope.Simple)
         End With
         DialogResult = Windows.Forms.DialogResult.OK
         Close()
