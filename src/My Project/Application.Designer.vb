@@ -1,0 +1,28 @@
+Option Strict On
+Option Explicit On
+
+Namespace My
+
+	Partial Friend Class MyApplication
+
+		<Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+		Public Sub New()
+			MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+			Me.IsSingleInstance = False
+			Me.EnableVisualStyles = True
+			Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+		End Sub
+
+		<Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+		Protected Overrides Sub OnCreateMainForm()
+			Me.MainForm = Global.RemoteDesktopPlus.My.Forms.MainForm
+		End Sub
+
+		<Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+		Protected Overrides Sub OnCreateSplashScreen()
+			Me.SplashScreen = Global.RemoteDesktopPlus.My.Forms.StatusForm
+		End Sub
+
+	End Class
+
+End Namespace
