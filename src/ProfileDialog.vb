@@ -97,9 +97,9 @@ Partial Friend NotInheritable Class ProfileDialog
             End Try
         End If
 
-        ' If this is the only profile (i.e. the first profile created),
+        ' If this is the only profile (a new or renamed profile is not stored yet),
         '  make it the default profile.
-        If ProfileStore.ProfileCount = 1 Then
+        If ProfileStore.ProfileCount = If(tempProfile = ProfileNameTextBox.Text, 1, 0) Then
             DefaultProfileCheckBox.Checked = True
         End If
 

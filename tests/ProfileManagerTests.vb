@@ -62,6 +62,17 @@ Public Class ProfileManagerTests
 	End Sub
 
 	<Fact>
+	Public Sub AddingASecondProfileKeepsTheFirstAsDefault()
+		Main.Show()
+		Dim Manager As ProfileManagerForm = OpenManager()
+
+		Answer(AddressOf Manager.AddButton.PerformClick, Fill("home", "bob", "pw1", "pw1", Secure:=False))
+		Answer(AddressOf Manager.AddButton.PerformClick, Fill("lab", "carol", "pw2", "pw2"))
+
+		Assert.Equal("home", ProfileStore.GetDefaultProfile())
+	End Sub
+
+	<Fact>
 	Public Sub EditShowsTheStoredProfileAndRenames()
 		Store()
 		Main.ProfileOption.Checked = False
