@@ -31,7 +31,7 @@ Partial Friend NotInheritable Class MainForm
 	''' Selects the default profile in the list.
 	''' </summary>
 	Friend Sub LoadListEntries()
-		ProfileComboBox.SelectedItem = ProfileStore.GetDefaultProfile()
+		ProfileComboBox.SelectedIndex = ProfileComboBox.FindStringExact(ProfileStore.GetDefaultProfile())
 	End Sub
 
 	Private Sub ProfileManagerButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProfileManagerButton.Click

@@ -5,7 +5,7 @@ Public Class StartTests
 	Public Sub MainWindowListsBothHivesWithTheDefaultSelected()
 		ProfileStore.SaveProfile("beta", "bob", "pw2", False, False)
 		ProfileStore.SaveProfile("alpha", "alice", "pw1", True, False)
-		ProfileStore.SetDefaultProfile("beta")
+		ProfileStore.SetDefaultProfile("Beta")
 
 		Main.Show()
 
