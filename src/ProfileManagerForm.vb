@@ -83,16 +83,19 @@ Partial Friend NotInheritable Class ProfileManagerForm
 				With ProfileGrid.Rows(ProfileGrid.Rows.Count - 1)
 					.Cells(0).Value = Item
 					'User name
-					If ProfileStore.UserProfilesKey.OpenSubKey(Item, False) IsNot Nothing Then
-						.Cells(1).Value = CType(ProfileStore.UserProfilesKey.OpenSubKey(Item).GetValue("UserName", Nothing), String)
+					Dim Key As Microsoft.Win32.RegistryKey = ProfileStore.UserProfilesKey.OpenSubKey(Item, False)
+					If Key IsNot Nothing Then
+						.Cells(1).Value = CType(Key.GetValue("UserName", Nothing), String)
 						' The On Top cell reflects which hive holds the profile: True for the
 						' current-user key, False for the machine key. A name found in both hives
 						' gives two rows, both showing the user-key values.
 						.Cells(3).Value = True
 					Else
-						.Cells(1).Value = CType(ProfileStore.MachineProfilesKey.OpenSubKey(Item).GetValue("UserName", Nothing), String)
+						Key = ProfileStore.MachineProfilesKey.OpenSubKey(Item)
+						.Cells(1).Value = CType(Key.GetValue("UserName", Nothing), String)
 						.Cells(3).Value = False
 					End If
+					Key.Close()
 					'Password
 					.Cells(2).Value = StrDup(8, Chr(164))
 					' The menu is attached per row, so right-clicking empty grid space shows
@@ -185,7 +188,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 			Next
 
 			DataGrid.CurrentRow.Cells(4).Value = True
-		ElseIf e.ColumnIndex = 3 Then 'Secure
+		ElseIf e.ColumnIndex = 3 AndAlso Not (e.RowIndex = -1) Then 'Secure
 			'Invert "OnTop-status"
 			If CType(DataGrid.CurrentRow.Cells(3).Value, Boolean) = False Then
 				DataGrid.CurrentRow.Cells(3).Value = True

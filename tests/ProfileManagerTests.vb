@@ -138,6 +138,9 @@ Public Class ProfileManagerTests
 		Dim Manager As ProfileManagerForm = OpenManager()
 		SelectRow(Manager, 1)
 
+		' A click on the column's header text: .NET raises it with row -1, Mono's grid not at all.
+		Manager.GetType().GetMethod("ProfileGrid_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Manager, {Manager.ProfileGrid, New DataGridViewCellEventArgs(3, -1)})
+		Assert.Equal("machine", Hives("beta"))
 		Raise(Manager.ProfileGrid, "OnCellContentClick", New DataGridViewCellEventArgs(3, 1))
 
 		Assert.Equal({"user", "bob/pw2"}, {Hives("beta"), Load("beta")})
