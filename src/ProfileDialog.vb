@@ -136,7 +136,7 @@ Partial Friend NotInheritable Class ProfileDialog
         Close()
     End Sub
 
-    Private Sub Promptx(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub ProfileDialog_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         ' Clear fields when the form is disposed
         ProfileNameTextBox.Clear()
         UserTextBox.Clear()
