@@ -81,25 +81,24 @@ Partial Friend NotInheritable Class ProfileDialog
         ' Delete old profile if renamed
         Dim oldProfile As String = Tag
 
-        Dim tempProfile As String = oldProfile
         ' Under Option Compare Text this test ignores case, so changing only the case of a name
         ' does not delete the old entry. An empty Tag means a new profile, so nothing is deleted.
-        If tempProfile <> ProfileNameTextBox.Text AndAlso tempProfile <> vbNullString Then
+        If oldProfile <> ProfileNameTextBox.Text AndAlso oldProfile <> vbNullString Then
             Try
                 ' The old profile may sit under either key. Each delete is tried on its own, and a
                 ' failure (for example, a missing key) is ignored.
-                ProfileStore.UserProfilesKey.DeleteSubKeyTree(tempProfile)
+                ProfileStore.UserProfilesKey.DeleteSubKeyTree(oldProfile)
             Catch
             End Try
             Try
-                ProfileStore.MachineProfilesKey.DeleteSubKeyTree(tempProfile)
+                ProfileStore.MachineProfilesKey.DeleteSubKeyTree(oldProfile)
             Catch
             End Try
         End If
 
         ' If this is the only profile (a new or renamed profile is not stored yet),
         '  make it the default profile.
-        If ProfileStore.ProfileCount = If(tempProfile = ProfileNameTextBox.Text, 1, 0) Then
+        If ProfileStore.ProfileCount = If(oldProfile = ProfileNameTextBox.Text, 1, 0) Then
             DefaultProfileCheckBox.Checked = True
         End If
 
