@@ -25,7 +25,7 @@ End Property
 '''<summary>
 '''Sets the icon, remembers the original profile name and applies the common form settings
 '''</summary>
-Private Sub OnLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+Private Sub frmProfileEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     With Me
         .Icon = My.Resources.AppIcon
         .Tag = txtProfileName.Text
