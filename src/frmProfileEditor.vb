@@ -61,8 +61,7 @@ Private Sub Button_Save(ByVal sender As Object, ByVal e As System.EventArgs) Han
         txtProfilePassword2.Clear()
         txtProfilePassword1.Focus()
     Else
-        Dim user_enc As String = Nothing
-        user_enc = ProfileCrypto.Encrypt(txtProfilePassword1.Text, ProfileCrypto.ProtectionScope.Simple)
+        Dim password_enc As String = ProfileCrypto.Encrypt(txtProfilePassword1.Text, ProfileCrypto.ProtectionScope.Simple)
         ProfileStore.SaveProfile(txtProfileName.Text, txtProfileUser.Text, txtProfilePassword1.Text, True, True)
 
         If CStr(Me.Tag) <> txtProfileName.Text Then
@@ -87,7 +86,7 @@ Private Sub Button_Save(ByVal sender As Object, ByVal e As System.EventArgs) Han
         With ApplicationHost.Forms.MainForm
             ProfileStore.LoadProfile(txtProfileName.Text, .txtUserName.Text, Nothing, True)
             .txtLastUserName.Text = .txtUserName.Text
-            .txtPassword.Text = ProfileCrypto.Decrypt(user_enc, ProfileCrypto.ProtectionScope.Simple)
+            .txtPassword.Text = ProfileCrypto.Decrypt(password_enc, ProfileCrypto.ProtectionScope.Simple)
         End With
         DialogResult = Windows.Forms.DialogResult.OK
         Close()
