@@ -24,9 +24,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 		With ProfileGrid.RowTemplate.DefaultCellStyle
 			' Left padding equals the header text offset, so row text lines up under the column
 			' header text.
-			Dim Rect As Rectangle = ProfileGrid.Columns(0).HeaderCell.ContentBounds
-			Dim Point As Point = Rect.Location
-			.Padding = New System.Windows.Forms.Padding(Point.X, 3, 0, 3)
+			.Padding = New System.Windows.Forms.Padding(ProfileGrid.Columns(0).HeaderCell.ContentBounds.X, 3, 0, 3)
 		End With
 
 		'Translations #########################################################################################################################
