@@ -174,25 +174,24 @@ Partial Friend NotInheritable Class ProfileManagerForm
 	End Sub
 
 	Private Sub ProfileGrid_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ProfileGrid.CellContentClick
-		Dim DataGrid As DataGridView = ProfileGrid
-		Dim Profile As String = DataGrid.CurrentRow.Cells(0).FormattedValue.ToString
+		Dim Profile As String = ProfileGrid.CurrentRow.Cells(0).FormattedValue.ToString
 
 		' RowIndex -1 is the header row.
 		If e.ColumnIndex = 4 AndAlso Not (e.RowIndex = -1) Then 'DefaultProfile
 			'Make all boxes empty (= default profile not set) and check current box (= set)
 			ProfileStore.SetDefaultProfile(Profile)
-			For Each TempRow As DataGridViewRow In DataGrid.Rows
+			For Each TempRow As DataGridViewRow In ProfileGrid.Rows
 				TempRow.Cells(4).Value = False
 			Next
 
-			DataGrid.CurrentRow.Cells(4).Value = True
+			ProfileGrid.CurrentRow.Cells(4).Value = True
 		ElseIf e.ColumnIndex = 3 AndAlso Not (e.RowIndex = -1) Then 'Secure
 			'Invert "OnTop-status"
-			If CType(DataGrid.CurrentRow.Cells(3).Value, Boolean) = False Then
-				DataGrid.CurrentRow.Cells(3).Value = True
+			If CType(ProfileGrid.CurrentRow.Cells(3).Value, Boolean) = False Then
+				ProfileGrid.CurrentRow.Cells(3).Value = True
 				ProfileStore.ShowOnTop = True
 			Else
-				DataGrid.CurrentRow.Cells(3).Value = False
+				ProfileGrid.CurrentRow.Cells(3).Value = False
 				ProfileStore.ShowOnTop = False
 			End If
 			' Saves the profile silently with the toggled flag. The grid is not reloaded, so the
@@ -286,8 +285,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 	End Sub
 
 	Private Sub DeleteProfile(ByVal SelectedIndex As Integer)
-		Dim DataGrid As DataGridView = ProfileGrid
-		Dim Profile As String = DataGrid.CurrentRow.Cells(0).FormattedValue.ToString
+		Dim Profile As String = ProfileGrid.CurrentRow.Cells(0).FormattedValue.ToString
 		Dim Result As MsgBoxResult = ProfileStore.ShowMessage("Delete profile ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2, ProfileStore.eLang.Profile_Manager, Application.ProductName)
 
 		If Result = MsgBoxResult.Yes Then
@@ -335,7 +333,7 @@ Partial Friend NotInheritable Class ProfileManagerForm
 			UpdateProfileGrid()
 
 			'Set focus to SelectedIndex
-			Dim RowCount As Integer = DataGrid.Rows.Count
+			Dim RowCount As Integer = ProfileGrid.Rows.Count
 			' Keeps the selection near the deleted row. With 3 rows, deleting index 2 leaves 2
 			' rows, so RowCount = SelectedIndex and row 1 is selected. Deleting index 0 selects
 			' the new row 0.
