@@ -38,6 +38,12 @@ Partial Friend NotInheritable Class MainForm
 		Using Manager As New ProfileManagerForm
 			Manager.ShowDialog(Me)
 		End Using
+
+		If ProfileStore.ProfileChanged Then
+			ProfileStore.ProfileChanged = False
+			CreateList()
+			LoadListEntries()
+		End If
 	End Sub
 
 	''' <summary>

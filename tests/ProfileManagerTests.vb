@@ -76,23 +76,32 @@ Public Class ProfileManagerTests
 	Public Sub EditShowsTheStoredProfileAndRenames()
 		Store()
 		Main.ProfileOption.Checked = False
-		Dim Manager As ProfileManagerForm = OpenManager()
-		SelectRow(Manager, 1)
-		Dim Shown As String = Nothing
+		Dim Shown As String = Nothing, Rows As String() = Nothing, Titled As Boolean
 
-		Answer(AddressOf Manager.EditButton.PerformClick,
+		Answer(AddressOf Main.ProfileManagerButton.PerformClick,
+			   Sub(Manager)
+				   SelectRow(DirectCast(Manager, ProfileManagerForm), 1)
+				   DirectCast(Manager, ProfileManagerForm).EditButton.PerformClick()
+			   End Sub,
 			   Sub(Form)
 				   With DirectCast(Form, ProfileDialog)
 					   Shown = .ProfileNameTextBox.Text & "/" & .UserTextBox.Text & "/" & .Password1TextBox.Text & "/" & .DefaultProfileCheckBox.Checked
 				   End With
 				   Fill("gamma", "carol", "pw3", "pw3", IsDefault:=True)(Form)
+			   End Sub,
+			   Sub(Manager)
+				   Rows = Grid(DirectCast(Manager, ProfileManagerForm))
+				   Titled = Main.ProfileComboBox.Text = Main.TitleLabel.Text
+				   Manager.Close()
 			   End Sub)
 
 		Assert.Equal("beta/bob/pw2/True", Shown)
 		Assert.Equal({"", "user", "carol/pw3", "gamma"}, {Hives("beta"), Hives("gamma"), Load("gamma"), ProfileStore.GetDefaultProfile()})
-		Assert.Equal(Main.ProfileComboBox.Text, Main.TitleLabel.Text)
+		Assert.True(Titled)
 		Assert.True(Main.ProfileOption.Checked)
-		Assert.Equal({"alpha|alice|" & Mask & "|True|False", "gamma|carol|" & Mask & "|True|True"}, Grid(Manager))
+		Assert.Equal({"alpha|alice|" & Mask & "|True|False", "gamma|carol|" & Mask & "|True|True"}, Rows)
+		Assert.Equal({"alpha", "gamma"}, Main.ProfileComboBox.Items.Cast(Of String)())
+		Assert.Equal("gamma", Main.ProfileComboBox.Text)
 	End Sub
 
 	<Fact>
